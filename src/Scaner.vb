@@ -10,12 +10,14 @@ Public Class Scaner
         ListBoxSearch.Items.Clear()                                                                             'Очищаем предыдущие результаты поиска
         ' The thread is created before the dialog; on cancel it is never started.
         thdScaner = New System.Threading.Thread(AddressOf Search_start)                                         'Создаем новый поток
+        thdScaner.IsBackground = True                                                                           'Закрытие окна завершает и поиск
         With FolderBrowserDialog                                                                                'Выводим FolderBrowserDialog
             .Description = "Пожалуйста, выберите папку или диск..."
             .ShowNewFolderButton = False
             .SelectedPath = My.Computer.FileSystem.SpecialDirectories.Desktop
             If .ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub                                     'Выходим, если FolderBrowserDialog - отмена
             LabelSearch.Text = "Идет поиск зловредов..."
+            ButtonSearch.Enabled = False                                                                        'Новый поиск - только после конца этого
             ' The path reaches Search_start as its thread parameter.
             thdScaner.Start(FolderBrowserDialog.SelectedPath)
         End With
@@ -29,30 +31,55 @@ Public Class Scaner
         Dim extensions() As String = {"*.*"}
         'Расширения вводятся таким образом
         '=================================================КОНЕЦ НАСТРОЕК=========================================
-        Dim Malwares() As String = Base.Lines
+        ' Controls are read and changed on the window's own thread only, through Invoke.
+        Dim Malwares() As String = Me.Invoke(New Func(Of String())(Function() Base.Lines))
         Dim md5Hash As MD5 = MD5.Create()
         Dim strb As New StringBuilder
         For Each ext As String In extensions
-            For Each file As String In Directory.GetFiles(SelectedPath, ext, SearchOption.AllDirectories)
+            For Each file As String In GetAllFiles(SelectedPath, ext)
                 ' The builder is reused for every file; without clearing it, hashes would run
                 ' together.
                 strb.Clear()
-                ' FileShare.ReadWrite lets files that other processes hold open for writing still
-                ' be read.
-                fs = New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                ' An MD5 digest is 16 bytes, each written as two hex digits: 32 characters, e.g.
-                ' byte 10 gives "0A".
-                Array.ForEach(Of Byte)(md5Hash.ComputeHash(fs), Sub(b As Byte) strb.Append(b.ToString("X2")))
-                fs.Close()
+                Try
+                    ' FileShare.ReadWrite lets files that other processes hold open for writing still
+                    ' be read.
+                    fs = New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
+                    Using fs
+                        ' An MD5 digest is 16 bytes, each written as two hex digits: 32 characters, e.g.
+                        ' byte 10 gives "0A".
+                        Array.ForEach(Of Byte)(md5Hash.ComputeHash(fs), Sub(b As Byte) strb.Append(b.ToString("X2")))
+                    End Using
+                Catch ex As UnauthorizedAccessException
+                    Continue For                                                                                'Пропускаем файл без прав на чтение
+                Catch ex As IOException
+                    md5Hash.Initialize()                                                                        'Сбрасываем хеш, начатый до ошибки чтения
+                    Continue For                                                                                'Пропускаем занятый или нечитаемый файл
+                End Try
                 ' Hashes are built in uppercase, so the comparison ignores case to also match list
                 ' lines written in lowercase.
                 If Malwares.Contains(strb.ToString, StringComparer.OrdinalIgnoreCase) Then
-                    ListBoxSearch.Items.Add(file)
+                    Me.Invoke(New MethodInvoker(Sub() ListBoxSearch.Items.Add(file)))
                 End If
             Next
         Next
-        LabelSearch.Text = "Процесс завершен!"
+        Me.Invoke(New MethodInvoker(Sub()
+                                        LabelSearch.Text = "Процесс завершен!"
+                                        ButtonSearch.Enabled = True
+                                    End Sub))
     End Sub
+
+    'Все файлы папки и ее подпапок; папки без прав на чтение пропускаются
+    Private Function GetAllFiles(ByVal Folder As String, ByVal ext As String) As List(Of String)
+        Dim Files As New List(Of String)
+        Try
+            Files.AddRange(Directory.GetFiles(Folder, ext))
+            For Each SubFolder As String In Directory.GetDirectories(Folder)
+                Files.AddRange(GetAllFiles(SubFolder, ext))
+            Next
+        Catch ex As UnauthorizedAccessException
+        End Try
+        Return Files
+    End Function
 
     'Кнопка сохранения отчета
     Private Sub ButtonLog_Click(sender As System.Object, e As System.EventArgs) Handles ButtonLog.Click

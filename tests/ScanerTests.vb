@@ -12,6 +12,8 @@ Public Class ScanerTests
 
     Public Sub New()
         Directory.CreateDirectory(Folder)
+        'As .NET does under a debugger: a control touched from another thread than its window's throws
+        Control.CheckForIllegalCrossThreadCalls = True
         Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Folder)
         Dim app As Object = Activator.CreateInstance(GetType(BacillusFileSearcher.Scaner).Assembly.GetType("BacillusFileSearcher.My.MyApplication"), True)
         app.GetType().GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
@@ -50,6 +52,8 @@ Public Class ScanerTests
         Next
         File.WriteAllText(Path.Combine(Folder, "clean.txt"), Eicar & " ")
         Click("ButtonSearch", True)
+        'While the search runs, its button opens no second one
+        Assert.Empty(Click("ButtonSearch", False))
         Dim deadline As Date = Date.Now.AddSeconds(30)
         Do Until Scaner.Controls("LabelSearch").Text = "Процесс завершен!" OrElse Date.Now > deadline
             Application.DoEvents()
@@ -63,9 +67,12 @@ Public Class ScanerTests
 
     <Fact>
     Public Sub StartThenSearchListsTheFilesWhoseHashIsInTheBase()
-        Dim found As String() = Search()
-        Assert.Equal("Процесс завершен!", Scaner.Controls("LabelSearch").Text)
-        Assert.Equal(found.OrderBy(Function(name) name), Listed().OrderBy(Function(name) name))
+        'A file that another holds open with no sharing can't be read, and is passed over
+        Using locked As New FileStream(Path.Combine(Folder, "locked.txt"), FileMode.Create, FileAccess.Write, FileShare.None)
+            Dim found As String() = Search()
+            Assert.Equal("Процесс завершен!", Scaner.Controls("LabelSearch").Text)
+            Assert.Equal(found.OrderBy(Function(name) name), Listed().OrderBy(Function(name) name))
+        End Using
     End Sub
 
     <Fact>
