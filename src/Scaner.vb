@@ -108,7 +108,7 @@ Public Class Scaner
     Private Sub Scaner_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' The hidden Base box holds the signature list; the search reads its lines, one hash per
         ' line.
-        Base.Text = My.Resources.mlv.ToString
+        Base.Text = My.Resources.mlv
     End Sub
 
     'Ссылка на страницу доната
