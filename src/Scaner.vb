@@ -26,7 +26,6 @@ Public Class Scaner
 
     'Процесс поиска
     Private Sub Search_start(ByVal SelectedPath As String)
-        Dim fs As FileStream
         '=================================НАСТРОЙКА ПОЛЬЗОВАТЕЛЯ! ВВЕДИТЕ НЕОБХОДИМЫЕ РАСШИРЕНИЯ СЮДА!=========================
         Dim extensions() As String = {"*.*"}
         'Расширения вводятся таким образом
@@ -43,8 +42,7 @@ Public Class Scaner
                 Try
                     ' FileShare.ReadWrite lets files that other processes hold open for writing still
                     ' be read.
-                    fs = New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
-                    Using fs
+                    Using fs As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                         ' An MD5 digest is 16 bytes, each written as two hex digits: 32 characters, e.g.
                         ' byte 10 gives "0A".
                         Array.ForEach(Of Byte)(md5Hash.ComputeHash(fs), Sub(b As Byte) strb.Append(b.ToString("X2")))
